@@ -636,7 +636,7 @@ End Sub
                             uxPrincipalInstallmentAmount.Text = PrinInstl.ToString("#0.00")
                             uxInterestInstallmentAmount.Text = String.Empty
                             uxManualInstallmentAmount.Text = String.Empty
-                            PageHelper.ResetControls(eControlState.Init)
+                            PageHelper.ResetControls(eControlState.Init, uxIntInstAmtStar)
                             PageHelper.ResetControls(eControlState.Required, uxPrinInstAmtStar)
                         End If
                     End If

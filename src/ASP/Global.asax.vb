@@ -1,0 +1,9 @@
+Namespace ASP
+''' <summary>
+''' The application class of the site.
+''' </summary>
+<System.Runtime.CompilerServices.CompilerGlobalScope()>
+Public Class global_asax
+    Inherits System.Web.HttpApplication
+End Class
+End Namespace
