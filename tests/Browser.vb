@@ -7,11 +7,12 @@ Imports System.Text.RegularExpressions
 ''' options of the lists that are not disabled, as the last answer held them.
 ''' </summary>
 Public Class Browser
+    Private Shared ReadOnly Url As String = Environment.GetEnvironmentVariable("SITE_URL")
     Public Page As String
     Private ReadOnly Fields As New NameValueCollection
 
     Public Sub New()
-        Load(New WebClient().DownloadData(Environment.GetEnvironmentVariable("SITE_URL")))
+        Load(New WebClient().DownloadData(Url))
     End Sub
 
     Private Sub Load(ByVal answer As Byte())
@@ -57,7 +58,7 @@ Public Class Browser
     End Function
 
     Private Function Post(ByVal form As NameValueCollection) As Browser
-        Load(New WebClient().UploadValues(Environment.GetEnvironmentVariable("SITE_URL"), form))
+        Load(New WebClient().UploadValues(Url, form))
         Return Me
     End Function
 
