@@ -46,12 +46,12 @@ Public Enum ePeriodicFrequencyNew
     Last = 1021
 End Enum
     ''' <summary>
-    ''' These sums are Shared, so one copy serves every request in the application. uxShow_Click
+    ''' These sums belong to the page, so each request has its own. uxShow_Click
     ''' zeroes them before Total adds into them, and AppendTotal reads them.
     ''' </summary>
-    Public Shared prinInstsum As Double = 0
-    Public Shared intInstSum As Double = 0
-    Public Shared totInstSum As Double = 0
+    Public prinInstsum As Double = 0
+    Public intInstSum As Double = 0
+    Public totInstSum As Double = 0
 
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -83,7 +83,7 @@ End Enum
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
 
         End Try
 
@@ -498,7 +498,7 @@ End Sub
                     ' Daily counts the days from disbursement to disbursement plus Period months.
                     ' For example, 1 Jan plus 2 months is 1 Mar, which is 59 days in a non-leap
                     ' year.
-                    instl = Val(CType(DateAdd(DateInterval.Month, CInt(Period.ToString()), DateValue(uxDisbursementDate.Text)).Subtract(CType(uxDisbursementDate.Text, Date)).Days, Integer))
+                    instl = Val(CType(DateAdd(DateInterval.Month, CInt(Period.ToString()), DateValue(uxDisbursementDate.Text)).Subtract(DateValue(uxDisbursementDate.Text)).Days, Integer))
                     FirstPrinInstDate = DateAdd(DateInterval.Day, 1, DateValue(uxDisbursementDate.Text))
 
                 Case ePeriodicFrequencyNew.Weekly

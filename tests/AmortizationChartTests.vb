@@ -74,6 +74,13 @@ Public Class AmortizationChartTests
         Assert.Equal(Date.Parse(firstProfit), Date.Parse(page.Value("uxFirstInterestInstallmentDate_uxDate")))
     End Sub
 
+    <Fact>
+    Public Sub DailyCountsTheDaysFromTheDisbursementDateOfToday()
+        Dim page As Browser = New Browser().Set("uxMethod", "2").PostBack("uxMethod").Set("uxLoanPeriod", "12") _
+            .Set("uxInterestRepaymentFrequency", "1001").PostBack("uxInterestRepaymentFrequency")
+        Assert.Equal((Date.Today.AddMonths(12) - Date.Today).Days.ToString(), page.Value("uxNoofInst"))
+    End Sub
+
     <Theory>
     <InlineData("6", "*", "*", "0.00", "0.00")>
     <InlineData("1", "*", "", "0.00", "")>
@@ -120,6 +127,14 @@ Public Class AmortizationChartTests
             Dim cell As Integer = column
             Assert.Equal(rows.Take(12).Sum(Function(row) Decimal.Parse(row(cell))), Decimal.Parse(totals(cell)))
         Next
+    End Sub
+
+    <Fact>
+    Public Sub ShowsAtTheSameTimeEachTotalTheirOwnSchedule()
+        Dim loans As String() = {"120000.00", "240000.00", "360000.00", "480000.00"}
+        Dim pages As Browser() = loans.Select(Function(loan) FilledForm().Set("uxLoanAmount", loan).Set("uxNoofInst", "1000")).ToArray()
+        Parallel.For(0, pages.Length, Sub(i) pages(i).Click("uxShow"))
+        Assert.Equal(loans, From page In pages Select page.ChartRows().Last()(3))
     End Sub
 
     <Theory>
