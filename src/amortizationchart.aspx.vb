@@ -198,16 +198,14 @@ Protected Sub uxShow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles
             If Not ValidateLoanDetails() Then Exit Sub
             Dim calcType As String
             calcType = GetCalculationtypeID(uxMethod.SelectedValue)
-            ' 1037 is FixedTotalInterest, 1039 is RULE78 and 1038 is IRR in
-            ' eInterestCalculationMethodNew. The label text is set by
-            ' uxMethod_SelectedIndexChanged, so that check also depends on the method change
-            ' having run.
-            If (calcType = "1037") _
+            ' The label text is set by uxMethod_SelectedIndexChanged, so that check also depends
+            ' on the method change having run.
+            If (calcType = eInterestCalculationMethodNew.FixedTotalInterest) _
                AndAlso (uxInstAmtLbl.Text.Equals("Total Profit") AndAlso (String.IsNullOrEmpty(uxInstallmentamount.Text))) Then
                 MessageBox.Show("Please Enter Total Profit")
                 Exit Sub
             End If
-            If (calcType = "1039") AndAlso (uxInstAmtLbl.Text.Equals("Rental Amount") AndAlso (String.IsNullOrEmpty(uxInstallmentamount.Text))) Then
+            If (calcType = eInterestCalculationMethodNew.RULE78) AndAlso (uxInstAmtLbl.Text.Equals("Rental Amount") AndAlso (String.IsNullOrEmpty(uxInstallmentamount.Text))) Then
                 MessageBox.Show("Please Enter Rental Amount")
                 Exit Sub
             End If
@@ -392,16 +390,16 @@ End Sub
     End Sub
 
     Protected Sub uxMethod_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles uxMethod.SelectedIndexChanged
-        ' The label of the amount row follows the calculation type: 1037 is Total Profit, 1038 is
-        ' Sale Value and 1039 is Rental Amount. Any other type hides the row.
+        ' The label of the amount row follows the calculation type: FixedTotalInterest is Total
+        ' Profit, IRR is Sale Value and RULE78 is Rental Amount. Any other type hides the row.
         Dim calcType As String = GetCalculationtypeID(uxMethod.SelectedValue)
         If Val(uxMethod.SelectedValue) > 0 Then
             uxInstAmtRow.Visible = True
-            If (calcType = 1037) Then
+            If (calcType = eInterestCalculationMethodNew.FixedTotalInterest) Then
                 uxInstAmtLbl.Text = "Total Profit"
-            ElseIf (calcType = 1038) Then
+            ElseIf (calcType = eInterestCalculationMethodNew.IRR) Then
                 uxInstAmtLbl.Text = "Sale Value"
-            ElseIf (calcType = 1039) Then
+            ElseIf (calcType = eInterestCalculationMethodNew.RULE78) Then
                 uxInstAmtLbl.Text = "Rental Amount"
             Else
                 uxInstAmtRow.Visible = False
@@ -410,7 +408,7 @@ End Sub
             ' ClearallVal runs only at the end, so the frequency tested here is the one chosen
             ' before this change.
             If uxInterestRepaymentFrequency.SelectedIndex > 0 Then
-                If calcType = 1037 Or calcType = 1038 Or calcType = 1039 Then
+                If calcType = eInterestCalculationMethodNew.FixedTotalInterest Or calcType = eInterestCalculationMethodNew.IRR Or calcType = eInterestCalculationMethodNew.RULE78 Then
                     uxInstAmtRow.Visible = True
                     uxInterestRate.Text = String.Empty
                 Else
@@ -419,7 +417,7 @@ End Sub
                     uxInstAmtRow.Visible = False
                     uxInstallmentamount.Text = String.Empty
                 End If
-                If calcType = 1039 Or calcType = 1038 Or calcType = 1037 Then
+                If calcType = eInterestCalculationMethodNew.RULE78 Or calcType = eInterestCalculationMethodNew.IRR Or calcType = eInterestCalculationMethodNew.FixedTotalInterest Then
                     uxPrincipalInstallmentAmount.Text = String.Empty
                     uxInterestInstallmentAmount.Text = String.Empty
                     uxManualInstallmentAmount.Text = String.Empty
@@ -620,9 +618,10 @@ End Sub
                     If Not String.IsNullOrEmpty(uxInstallmentamount.Text) Then Instamount = CDec(Val(uxInstallmentamount.Text))
                     Dim dtInterestTable As New DataTable
 
-                    ' Types 1039, 1038 and 1033 take no split amounts. Every other type marks both
-                    ' split fields as required, and 1036 marks only principal as required.
-                    If (calcType = 1039 Or calcType = 1038 Or calcType = 1033) Then
+                    ' RULE78, IRR and DecliningBalanceAmortization take no split amounts. Every
+                    ' other type marks both split fields as required, and ProfitOnReducingBalance
+                    ' marks only principal as required.
+                    If (calcType = eInterestCalculationMethodNew.RULE78 Or calcType = eInterestCalculationMethodNew.IRR Or calcType = eInterestCalculationMethodNew.DecliningBalanceAmortization) Then
                         uxPrincipalInstallmentAmount.Text = String.Empty
                         uxInterestInstallmentAmount.Text = String.Empty
 
@@ -632,7 +631,7 @@ End Sub
                         uxPrincipalInstallmentAmount.Text = PrinInstl.ToString("#0.00")
                         uxInterestInstallmentAmount.Text = IntInstl.ToString("#0.00")
                         PageHelper.ResetControls(eControlState.Required, uxPrinInstAmtStar, uxIntInstAmtStar)
-                        If calcType = 1036 Then
+                        If calcType = eInterestCalculationMethodNew.ProfitOnReducingBalance Then
                             uxPrincipalInstallmentAmount.Text = PrinInstl.ToString("#0.00")
                             uxInterestInstallmentAmount.Text = String.Empty
                             uxManualInstallmentAmount.Text = String.Empty
@@ -643,10 +642,10 @@ End Sub
                     uxLoanAmount.AutoPostBack = True
                 Else
                     ' When validation fails and there is no rate, the split fields become
-                    ' read-only. The entered amount is kept only for 1038, the Sale Value.
+                    ' read-only. The entered amount is kept only for IRR, the Sale Value.
                     If Val(uxInterestRate.Text) = 0 Then
                         PageHelper.ResetControls(eControlState.[ReadOnly], uxPrincipalInstallmentAmount, uxInterestInstallmentAmount)
-                        If calcType <> 1038 Then
+                        If calcType <> eInterestCalculationMethodNew.IRR Then
                             uxInstallmentamount.Text = String.Empty
                         End If
                     End If
