@@ -221,7 +221,7 @@ Protected Sub uxShow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles
             ' "12.50". A date that DateTime.Parse rejects throws into the Catch below.
             ds = obj.GetAmortizationChart(CInt(calcType), CDec(Val(uxInstallmentamount.Text)), Val(uxNoofInst.Text), uxInterestRepaymentFrequency.SelectedValue, _
                                 uxInterestRepaymentFrequency.SelectedValue, 0, CDec(Val(uxLoanAmount.Text)), _
-                                    DateTime.Parse(uxDisbursementDate.Text).ToString("dd-MMM-yyyy"), DateTime.Parse(uxFirstInstallmentDate.Text).ToString("dd-MMM-yyyy"), DateTime.Parse(uxFirstInterestInstallmentDate.Text).ToString("dd-MMM-yyyy"), 0, 0, Double.Parse((Val(uxInterestRate.Text)).ToString()).ToString("#0.00"))
+                                    DateTime.Parse(uxDisbursementDate.Text).ToString("dd-MMM-yyyy"), DateTime.Parse(uxFirstInstallmentDate.Text).ToString("dd-MMM-yyyy"), DateTime.Parse(uxFirstInterestInstallmentDate.Text).ToString("dd-MMM-yyyy"), 0, 0, Val(uxInterestRate.Text).ToString("#0.00"))
             ' If the service returns no rows, the panel is still shown with an empty grid. A
             ' result with no table throws into the Catch.
             If ds.Tables(0).Rows.Count > 0 Then
@@ -292,7 +292,6 @@ Public Sub AppendTotal()
     Try
         Dim dtTotal As New DataTable
 
-        Dim GetTotal As GridView = uxAmortizationChartGrid
         If ViewState("Totalvalue") IsNot Nothing Then
             dtTotal = CType(ViewState("Totalvalue"), DataTable)
         Else
@@ -318,9 +317,8 @@ Public Sub AppendTotal()
         dtTotal.Rows.Add(newrow)
 
 
-        GetTotal.DataSource = dtTotal
-        GetTotal.DataBind()
-        GetTotal = Nothing
+        uxAmortizationChartGrid.DataSource = dtTotal
+        uxAmortizationChartGrid.DataBind()
 
         ' After the rebind the totals row is always the last grid row. AppendTotal always adds it,
         ' so Rows.Count is at least 1 here. The style must be set after DataBind because binding
@@ -413,7 +411,6 @@ End Sub
                     uxInterestRate.Text = String.Empty
                 Else
                     uxInterestRate.Visible = True
-                    uxInterestRate.Visible = True
                     uxInstAmtRow.Visible = False
                     uxInstallmentamount.Text = String.Empty
                 End If
@@ -496,7 +493,7 @@ End Sub
                     ' Daily counts the days from disbursement to disbursement plus Period months.
                     ' For example, 1 Jan plus 2 months is 1 Mar, which is 59 days in a non-leap
                     ' year.
-                    instl = Val(CType(DateAdd(DateInterval.Month, CInt(Period.ToString()), DateValue(uxDisbursementDate.Text)).Subtract(DateValue(uxDisbursementDate.Text)).Days, Integer))
+                    instl = DateAdd(DateInterval.Month, Period, DateValue(uxDisbursementDate.Text)).Subtract(DateValue(uxDisbursementDate.Text)).Days
                     FirstPrinInstDate = DateAdd(DateInterval.Day, 1, DateValue(uxDisbursementDate.Text))
 
                 Case ePeriodicFrequencyNew.Weekly
@@ -550,43 +547,42 @@ End Sub
     ''' </summary>
     Private Sub GetFirstInstallmentDate()
         Dim days As Integer
-        Dim diff As Integer = CType(Nothing, Integer)
         If uxInterestRepaymentFrequency.SelectedIndex > 0 Then
             If uxInterestRepaymentFrequency.SelectedValue = ePeriodicFrequencyNew.Monthly Then
-                days = CType(1, Integer)
-                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Month, CType(days, Double), DateValue(uxDisbursementDate.Text))
-                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Month, CType(days, Double), DateValue(uxDisbursementDate.Text))
+                days = 1
+                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Month, days, DateValue(uxDisbursementDate.Text))
+                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Month, days, DateValue(uxDisbursementDate.Text))
 
             ElseIf uxInterestRepaymentFrequency.SelectedValue = ePeriodicFrequencyNew.Quarterly Then
-                days = CType(3, Integer)
-                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Month, CType(days, Double), DateValue(uxDisbursementDate.Text))
-                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Month, CType(days, Double), DateValue(uxDisbursementDate.Text))
+                days = 3
+                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Month, days, DateValue(uxDisbursementDate.Text))
+                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Month, days, DateValue(uxDisbursementDate.Text))
             ElseIf uxInterestRepaymentFrequency.SelectedValue = ePeriodicFrequencyNew.Yearly Then
-                days = CType(12, Integer)
-                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Month, CType(days, Double), DateValue(uxDisbursementDate.Text))
-                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Month, CType(days, Double), DateValue(uxDisbursementDate.Text))
+                days = 12
+                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Month, days, DateValue(uxDisbursementDate.Text))
+                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Month, days, DateValue(uxDisbursementDate.Text))
             ElseIf uxInterestRepaymentFrequency.SelectedValue = ePeriodicFrequencyNew.BI_Monthly Then
-                days = CType(2, Integer)
-                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Month, CType(days, Double), DateValue(uxDisbursementDate.Text))
-                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Month, CType(days, Double), DateValue(uxDisbursementDate.Text))
+                days = 2
+                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Month, days, DateValue(uxDisbursementDate.Text))
+                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Month, days, DateValue(uxDisbursementDate.Text))
             ElseIf uxInterestRepaymentFrequency.SelectedValue = ePeriodicFrequencyNew.Weekly Then
-                days = CType(7, Integer)
-                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Day, CType(days, Double), DateValue(uxDisbursementDate.Text))
-                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Day, CType(days, Double), DateValue(uxDisbursementDate.Text))
+                days = 7
+                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Day, days, DateValue(uxDisbursementDate.Text))
+                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Day, days, DateValue(uxDisbursementDate.Text))
             ElseIf uxInterestRepaymentFrequency.SelectedValue = ePeriodicFrequencyNew.Bi_Weekly Then
-                days = CType(14, Integer)
-                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Day, CType(days, Double), DateValue(uxDisbursementDate.Text))
-                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Day, CType(days, Double), DateValue(uxDisbursementDate.Text))
+                days = 14
+                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Day, days, DateValue(uxDisbursementDate.Text))
+                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Day, days, DateValue(uxDisbursementDate.Text))
             ElseIf uxInterestRepaymentFrequency.SelectedValue = ePeriodicFrequencyNew.Fortnightly Then
-                days = CType(15, Integer)
-                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Day, CType(days, Double), DateValue(uxDisbursementDate.Text))
-                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Day, CType(days, Double), DateValue(uxDisbursementDate.Text))
+                days = 15
+                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Day, days, DateValue(uxDisbursementDate.Text))
+                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Day, days, DateValue(uxDisbursementDate.Text))
             End If
         Else
             ' With no frequency chosen, days is still 0, so both dates become the disbursement
             ' date.
-            uxFirstInterestInstallmentDate.Text = Format(DateValue(DateAdd(DateInterval.Month, CType(days, Double), Date.Parse(uxDisbursementDate.Text)).ToString()), "dd-MMM-yyyy")
-            uxFirstInstallmentDate.Text = Format(DateValue(DateAdd(DateInterval.Month, CType(days, Double), Date.Parse(uxDisbursementDate.Text)).ToString()), "dd-MMM-yyyy")
+            uxFirstInterestInstallmentDate.Text = Format(DateValue(DateAdd(DateInterval.Month, days, Date.Parse(uxDisbursementDate.Text)).ToString()), "dd-MMM-yyyy")
+            uxFirstInstallmentDate.Text = Format(DateValue(DateAdd(DateInterval.Month, days, Date.Parse(uxDisbursementDate.Text)).ToString()), "dd-MMM-yyyy")
         End If
 
         GetInstallmentAmounts()
@@ -595,8 +591,6 @@ End Sub
     Private Sub GetInstallmentAmounts()
         Dim PrinInstl, IntInstl As Decimal
         Dim Loan As New LoanAccount
-        Dim dtAmortization As New DataTable
-        Dim LAccId As Integer = Nothing
         Dim Firstinstdate1 As Nullable(Of System.DateTime)
         Try
             Dim calcType As String = GetCalculationtypeID(uxMethod.SelectedValue)
@@ -616,7 +610,6 @@ End Sub
 
                     Dim Instamount As Nullable(Of Decimal) = Nothing
                     If Not String.IsNullOrEmpty(uxInstallmentamount.Text) Then Instamount = CDec(Val(uxInstallmentamount.Text))
-                    Dim dtInterestTable As New DataTable
 
                     ' RULE78, IRR and DecliningBalanceAmortization take no split amounts. Every
                     ' other type marks both split fields as required, and ProfitOnReducingBalance
