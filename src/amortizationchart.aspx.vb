@@ -249,34 +249,34 @@ Public Sub Total()
     Try
 
      
-        Dim intsInstSum As String
-        Dim princInstSum As String
-        Dim totalInstSum As String
+        Dim intInstCell As String
+        Dim prinInstCell As String
+        Dim totInstCell As String
 
         ' The sums are read from the grid's rendered cells: column 2 is principal, 3 is profit and
         ' 4 is the total installment. This must run after the chart is bound and before
         ' AppendTotal rebinds with the totals row, or that row would be summed too.
         For Index As Integer = 0 To uxAmortizationChartGrid.Rows.Count - 1
 
-            princInstSum = uxAmortizationChartGrid.Rows(Index).Cells(2).Text
+            prinInstCell = uxAmortizationChartGrid.Rows(Index).Cells(2).Text
 
-            If princInstSum.Trim = "&nbsp;" Then
-                princInstSum = 0
+            If prinInstCell.Trim = "&nbsp;" Then
+                prinInstCell = 0
             End If
-            prinInstsum += Convert.ToDouble(princInstSum)
+            prinInstsum += Convert.ToDouble(prinInstCell)
 
 
-            intsInstSum = uxAmortizationChartGrid.Rows(Index).Cells(3).Text
-            If intsInstSum.Trim = "&nbsp;" Then
-                intsInstSum = 0
+            intInstCell = uxAmortizationChartGrid.Rows(Index).Cells(3).Text
+            If intInstCell.Trim = "&nbsp;" Then
+                intInstCell = 0
             End If
-            intInstSum += Convert.ToDouble(intsInstSum)
+            intInstSum += Convert.ToDouble(intInstCell)
 
-            totalInstSum = uxAmortizationChartGrid.Rows(Index).Cells(4).Text
-            If totalInstSum.Trim = "&nbsp;" Then
-                totalInstSum = 0
+            totInstCell = uxAmortizationChartGrid.Rows(Index).Cells(4).Text
+            If totInstCell.Trim = "&nbsp;" Then
+                totInstCell = 0
             End If
-            totInstSum += Convert.ToDouble(totalInstSum)
+            totInstSum += Convert.ToDouble(totInstCell)
 
 
         Next
@@ -546,43 +546,43 @@ End Sub
     ''' here leave both dates unchanged.
     ''' </summary>
     Private Sub GetFirstInstallmentDate()
-        Dim days As Integer
+        Dim offset As Integer
         If uxInterestRepaymentFrequency.SelectedIndex > 0 Then
             If uxInterestRepaymentFrequency.SelectedValue = ePeriodicFrequencyNew.Monthly Then
-                days = 1
-                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Month, days, DateValue(uxDisbursementDate.Text))
-                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Month, days, DateValue(uxDisbursementDate.Text))
+                offset = 1
+                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Month, offset, DateValue(uxDisbursementDate.Text))
+                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Month, offset, DateValue(uxDisbursementDate.Text))
 
             ElseIf uxInterestRepaymentFrequency.SelectedValue = ePeriodicFrequencyNew.Quarterly Then
-                days = 3
-                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Month, days, DateValue(uxDisbursementDate.Text))
-                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Month, days, DateValue(uxDisbursementDate.Text))
+                offset = 3
+                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Month, offset, DateValue(uxDisbursementDate.Text))
+                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Month, offset, DateValue(uxDisbursementDate.Text))
             ElseIf uxInterestRepaymentFrequency.SelectedValue = ePeriodicFrequencyNew.Yearly Then
-                days = 12
-                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Month, days, DateValue(uxDisbursementDate.Text))
-                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Month, days, DateValue(uxDisbursementDate.Text))
+                offset = 12
+                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Month, offset, DateValue(uxDisbursementDate.Text))
+                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Month, offset, DateValue(uxDisbursementDate.Text))
             ElseIf uxInterestRepaymentFrequency.SelectedValue = ePeriodicFrequencyNew.BI_Monthly Then
-                days = 2
-                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Month, days, DateValue(uxDisbursementDate.Text))
-                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Month, days, DateValue(uxDisbursementDate.Text))
+                offset = 2
+                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Month, offset, DateValue(uxDisbursementDate.Text))
+                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Month, offset, DateValue(uxDisbursementDate.Text))
             ElseIf uxInterestRepaymentFrequency.SelectedValue = ePeriodicFrequencyNew.Weekly Then
-                days = 7
-                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Day, days, DateValue(uxDisbursementDate.Text))
-                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Day, days, DateValue(uxDisbursementDate.Text))
+                offset = 7
+                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Day, offset, DateValue(uxDisbursementDate.Text))
+                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Day, offset, DateValue(uxDisbursementDate.Text))
             ElseIf uxInterestRepaymentFrequency.SelectedValue = ePeriodicFrequencyNew.Bi_Weekly Then
-                days = 14
-                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Day, days, DateValue(uxDisbursementDate.Text))
-                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Day, days, DateValue(uxDisbursementDate.Text))
+                offset = 14
+                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Day, offset, DateValue(uxDisbursementDate.Text))
+                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Day, offset, DateValue(uxDisbursementDate.Text))
             ElseIf uxInterestRepaymentFrequency.SelectedValue = ePeriodicFrequencyNew.Fortnightly Then
-                days = 15
-                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Day, days, DateValue(uxDisbursementDate.Text))
-                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Day, days, DateValue(uxDisbursementDate.Text))
+                offset = 15
+                uxFirstInterestInstallmentDate.Text = DateAdd(DateInterval.Day, offset, DateValue(uxDisbursementDate.Text))
+                uxFirstInstallmentDate.Text = DateAdd(DateInterval.Day, offset, DateValue(uxDisbursementDate.Text))
             End If
         Else
-            ' With no frequency chosen, days is still 0, so both dates become the disbursement
+            ' With no frequency chosen, offset is still 0, so both dates become the disbursement
             ' date.
-            uxFirstInterestInstallmentDate.Text = Format(DateValue(DateAdd(DateInterval.Month, days, Date.Parse(uxDisbursementDate.Text)).ToString()), "dd-MMM-yyyy")
-            uxFirstInstallmentDate.Text = Format(DateValue(DateAdd(DateInterval.Month, days, Date.Parse(uxDisbursementDate.Text)).ToString()), "dd-MMM-yyyy")
+            uxFirstInterestInstallmentDate.Text = Format(DateValue(DateAdd(DateInterval.Month, offset, Date.Parse(uxDisbursementDate.Text)).ToString()), "dd-MMM-yyyy")
+            uxFirstInstallmentDate.Text = Format(DateValue(DateAdd(DateInterval.Month, offset, Date.Parse(uxDisbursementDate.Text)).ToString()), "dd-MMM-yyyy")
         End If
 
         GetInstallmentAmounts()
