@@ -591,7 +591,7 @@ End Sub
     Private Sub GetInstallmentAmounts()
         Dim PrinInstl, IntInstl As Decimal
         Dim Loan As New LoanAccount
-        Dim Firstinstdate1 As Nullable(Of System.DateTime)
+        Dim firstInstDate As Nullable(Of System.DateTime)
         Try
             Dim calcType As String = GetCalculationtypeID(uxMethod.SelectedValue)
             ' Amounts are prepared only when the type, frequency, loan amount and period are all
@@ -599,7 +599,7 @@ End Sub
             If Val(calcType) > 0 And Val(uxInterestRepaymentFrequency.SelectedValue) > 0 And Val(uxLoanAmount.Text) > 0 And Val(uxLoanPeriod.Text) > 0 Then
                 If ValidateLoanDetails() Then
 
-                    If Not String.IsNullOrEmpty(uxFirstInstallmentDate.Text.Trim()) Then Firstinstdate1 = DateValue(uxFirstInstallmentDate.Text)
+                    If Not String.IsNullOrEmpty(uxFirstInstallmentDate.Text.Trim()) Then firstInstDate = DateValue(uxFirstInstallmentDate.Text)
 
                     Dim compoundingFreq As Nullable(Of Short) = Nothing
                     If Not ViewState("InterestCompoundingFrequency") Is Nothing Then
